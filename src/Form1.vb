@@ -119,7 +119,7 @@ Public Class Form1
         Else
 
             'File Deletion on Disk.
-            File.Delete("Data\" & SelectedSheet.Title)
+            File.Delete(Path.Combine("Data", SelectedSheet.Title))
             ' The file path is built from Title, so Title must equal the file name the sheet was
             ' created from.
             SheetBindingSource.Remove(SelectedSheet)

@@ -52,6 +52,7 @@ Partial Class MDIParent1
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Name = "MDIParent1"
         Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Answer Sheet"
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -1,0 +1,57 @@
+Imports System.Reflection
+
+Public Class RuleTests
+
+    <Fact>
+    Sub SheetFilesReadBack()
+        RunInData(Sub()
+                      Assert.Equal(2, New Sheet("Two").NumOptions)
+                      Assert.Equal(3, New Sheet("Three").NumOptions)
+                      Dim graded As New Sheet("Graded")
+                      Assert.Equal("abc", graded.CorrectAns)
+                      Assert.Equal("aEc", graded.UserAns)
+                      Assert.Equal(3, graded.NumOfQues)
+                      Assert.Equal("CWC", graded.GetResult())
+                  End Sub, "Two", "Fab  ab", "Three", "Fabc abc", "Graded", "CabcdaabEcc")
+    End Sub
+
+    <Theory>
+    <InlineData("", "abcd", "ab", "Kindly enter a title for the sheet...")>
+    <InlineData("Quiz1", "abcd", "", "Enter atleast answer for one question...")>
+    <InlineData("Quiz1", " a c", "ab", "Invalid answer entered... Please check once again...")>
+    <InlineData("Quiz1", "abca", "ab", "Duplicate values detected")>
+    Sub CreateRefusesABadSheet(title As String, choices As String, answers As String, refusal As String)
+        RunInData(Sub()
+                      Assert.Equal(refusal, Create(title, choices, answers))
+                      Assert.Empty(Directory.GetFiles("Data"))
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Sub CreateSqueezesTheChoices()
+        RunInData(Sub()
+                      Assert.Null(Create("Quiz1", " a c", "caa"))
+                      Assert.Equal("Fac  caa", ReadSheet("Quiz1"))
+                  End Sub)
+    End Sub
+
+    ''' <summary>Fills MDIParent2 as opened from Form1, leaves the choices, then presses Add unless that was refused; returns the refusal, if any.</summary>
+    Private Function Create(title As String, choices As String, answers As String) As String
+        Dim refusal As String = Nothing
+        Form1.Show()
+        AddHandler MDIParent2.Shown, Sub()
+                                         MDIParent2.TitleBox.Text = title
+                                         MDIParent2.AnsBox.Text = answers
+                                         MDIParent2.MaskedTextBox1.Text = choices
+                                         refusal = CloseMsgBoxes(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MDIParent2.MaskedTextBox1, {EventArgs.Empty}))
+                                         If refusal Is Nothing Then refusal = CloseMsgBoxes(Sub() MDIParent2.Button1.PerformClick())
+                                         If MDIParent2.Visible Then
+                                             MDIParent2.MaskedTextBox1.Text = "abcd"
+                                             MDIParent2.Close()
+                                         End If
+                                     End Sub
+        Form1.Button1.PerformClick()
+        Return refusal
+    End Function
+
+End Class
