@@ -19,13 +19,7 @@ Public Class JobTests
     <Fact>
     Sub CreateWritesTheKeyAndListsIt()
         RunInData(Sub()
-                      Form1.Show()
-                      AddHandler MDIParent2.Shown, Sub()
-                                                       MDIParent2.TitleBox.Text = "Quiz1"
-                                                       MDIParent2.AnsBox.Text = "abca"
-                                                       MDIParent2.Button1.PerformClick()
-                                                   End Sub
-                      Form1.Button1.PerformClick()
+                      Assert.Null(Create("Quiz1", "abcd", "abca"))
                       Assert.Equal("Fabcdabca", ReadSheet("Quiz1"))
                       Assert.Equal("Quiz1", Form1.DataGridView1.Rows(0).Cells(0).Value)
                   End Sub)

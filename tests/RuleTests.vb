@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class RuleTests
 
     <Fact>
@@ -34,24 +32,5 @@ Public Class RuleTests
                       Assert.Equal("Fac  caa", ReadSheet("Quiz1"))
                   End Sub)
     End Sub
-
-    ''' <summary>Fills MDIParent2 as opened from Form1, leaves the choices, then presses Add unless that was refused; returns the refusal, if any.</summary>
-    Private Function Create(title As String, choices As String, answers As String) As String
-        Dim refusal As String = Nothing
-        Form1.Show()
-        AddHandler MDIParent2.Shown, Sub()
-                                         MDIParent2.TitleBox.Text = title
-                                         MDIParent2.AnsBox.Text = answers
-                                         MDIParent2.MaskedTextBox1.Text = choices
-                                         refusal = CloseMsgBoxes(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MDIParent2.MaskedTextBox1, {EventArgs.Empty}))
-                                         If refusal Is Nothing Then refusal = CloseMsgBoxes(Sub() MDIParent2.Button1.PerformClick())
-                                         If MDIParent2.Visible Then
-                                             MDIParent2.MaskedTextBox1.Text = "abcd"
-                                             MDIParent2.Close()
-                                         End If
-                                     End Sub
-        Form1.Button1.PerformClick()
-        Return refusal
-    End Function
 
 End Class

@@ -55,6 +55,25 @@ Module UI
         Return text
     End Function
 
+    ''' <summary>Fills MDIParent2 as opened from Form1, leaves the choices, then presses Add unless that was refused; returns the refusal, if any.</summary>
+    Function Create(title As String, choices As String, answers As String) As String
+        Dim refusal As String = Nothing
+        Form1.Show()
+        AddHandler MDIParent2.Shown, Sub()
+                                         MDIParent2.TitleBox.Text = title
+                                         MDIParent2.AnsBox.Text = answers
+                                         MDIParent2.MaskedTextBox1.Text = choices
+                                         refusal = CloseMsgBoxes(Sub() GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MDIParent2.MaskedTextBox1, {EventArgs.Empty}))
+                                         If refusal Is Nothing Then refusal = CloseMsgBoxes(Sub() MDIParent2.Button1.PerformClick())
+                                         If MDIParent2.Visible Then
+                                             MDIParent2.MaskedTextBox1.Text = "abcd"
+                                             MDIParent2.Close()
+                                         End If
+                                     End Sub
+        Form1.Button1.PerformClick()
+        Return refusal
+    End Function
+
     Sub DoubleClickRow(row As Integer)
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).
             Invoke(Form1.DataGridView1, {New DataGridViewCellEventArgs(0, row)})
