@@ -57,7 +57,9 @@ Public Class MDIParent2
 
 
         'Add answer to data
-        Form1.SheetBindingSource.Add(New Sheet(TitleBox.Text, AnsBox.Text, A, B, C, D))
+        Dim NewSheet As New Sheet(TitleBox.Text, AnsBox.Text, A, B, C, D)
+        If Not NewSheet.Saved Then Return
+        Form1.SheetBindingSource.Add(NewSheet)
         Me.Close()
     End Sub
 

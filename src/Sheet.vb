@@ -12,6 +12,7 @@ Public Class Sheet
     Private SheetData As String
     Public NumOptions As Integer
     Public Corrected As Boolean
+    Public Saved As Boolean
 
 
     'Constructer
@@ -55,6 +56,7 @@ Public Class Sheet
         posOption3 = str(3)
         PosOption4 = str(4)
         SheetData = str.Substring(5)
+        CorAns = SheetData
         EvalNumOptions()
         If Corrected Then
             SepCorUsr()
@@ -171,7 +173,9 @@ Public Class Sheet
             ' the layout the reading constructor parses.
             s.WriteLine(SheetData)
             s.Close()
-        Catch ioe As IO.IOException
+            Saved = True
+        Catch ex As Exception
+            Saved = False
             MsgBox("Error creating entry... Better check the title once..." + vbCrLf + "It must not contain characters that are illegal for a filename")
         End Try
     End Sub
