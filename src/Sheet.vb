@@ -4,7 +4,7 @@ Public Class Sheet
     Private FPath As String
     Private CorAns As String = String.Empty
     Private UsrAns As String = String.Empty
-    Private tle As String
+    Private SheetTitle As String
     Private PosOption1 As Char
     Private PosOption2 As Char
     Private posOption3 As Char
@@ -18,7 +18,7 @@ Public Class Sheet
     'Constructer
     Public Sub New(ByVal name As String, ByVal ShData As String, ByVal op1 As String, ByVal op2 As String, ByVal op3 As String, ByVal op4 As String)
         FPath = "Data\" + name
-        tle = name
+        SheetTitle = name
         ' Assigning Nothing to a Boolean gives False, so the file is written with the "F" flag.
         Corrected = Nothing
         PosOption1 = op1
@@ -39,7 +39,7 @@ Public Class Sheet
 
     Public Sub New(ByVal name As String)
         FPath = "Data\" + name
-        tle = name
+        SheetTitle = name
         Dim s As New IO.StreamReader(FPath)
         Dim str As String
         str = s.ReadLine
@@ -111,14 +111,13 @@ Public Class Sheet
 
     Public ReadOnly Property Options() As String
         Get
-            Dim tmp As String = PosOption1 + PosOption2 + posOption3 + PosOption4
-            Return tmp
+            Return PosOption1 + PosOption2 + posOption3 + PosOption4
         End Get
     End Property
 
     Public ReadOnly Property Title() As String
         Get
-            Return tle
+            Return SheetTitle
         End Get
     End Property
 
