@@ -66,7 +66,7 @@ Public Class MDIParent2
     Private Sub MaskedTextBox1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaskedTextBox1.LostFocus
         Dim actLen As Integer = MaskedTextBox1.Text.Length 'Get actual length of string in textbox, disregarding whitespace
 
-        Dim volt As String = String.Empty           'Create new temporary string 
+        Dim choices As String = String.Empty        'Create new temporary string 
         If actLen = 0 Then                          'If no answer choices are entered then reset them...
             MaskedTextBox1.Text = masktext
         Else                                        'Else clear whitespace
@@ -74,14 +74,14 @@ Public Class MDIParent2
             ' "ac".
             For i = 0 To actLen - 1
                 If Not MaskedTextBox1.Text.Chars(i) = " " Then
-                    volt += MaskedTextBox1.Text.Chars(i)
+                    choices += MaskedTextBox1.Text.Chars(i)
                 End If
             Next
 
-            actLen = volt.Length
+            actLen = choices.Length
             For i = 0 To actLen - 1                 'And then check for duplicate answer choices 
                 ' A duplicate leaves masktext unchanged and keeps focus here until it is fixed.
-                If volt.IndexOf(volt.Chars(i)) <> volt.LastIndexOf(volt.Chars(i)) Then
+                If choices.IndexOf(choices.Chars(i)) <> choices.LastIndexOf(choices.Chars(i)) Then
                     MsgBox("Duplicate values detected")         'Show message if duplicate values detected
                     MaskedTextBox1.Focus()                      'and regain focus
                     Return
@@ -89,11 +89,11 @@ Public Class MDIParent2
             Next
             ' Padding lets Button1_Click read Chars(0) to Chars(3) however few choices remain.
             For i = actLen - 1 To 3                 'Else if unique values then add whitespace for empty options and set new masktext
-                volt += " "
+                choices += " "
             Next
 
-            MaskedTextBox1.Text = volt.ToLower  'Update textbox
-            masktext = volt.ToLower             'Update mask
+            MaskedTextBox1.Text = choices.ToLower  'Update textbox
+            masktext = choices.ToLower             'Update mask
         End If
     End Sub
 
