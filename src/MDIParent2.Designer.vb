@@ -84,7 +84,7 @@ Partial Class MDIParent2
         Me.AnsBox.CharacterCasing = System.Windows.Forms.CharacterCasing.Lower
         Me.AnsBox.Location = New System.Drawing.Point(12, 96)
         Me.AnsBox.Multiline = True
-        Me.AnsBox.Name = "TextBox1"
+        Me.AnsBox.Name = "AnsBox"
         Me.AnsBox.Size = New System.Drawing.Size(498, 212)
         Me.AnsBox.TabIndex = 2
         '
@@ -119,7 +119,7 @@ Partial Class MDIParent2
         'TitleBox
         '
         Me.TitleBox.Location = New System.Drawing.Point(48, 10)
-        Me.TitleBox.Name = "TextBox2"
+        Me.TitleBox.Name = "TitleBox"
         Me.TitleBox.Size = New System.Drawing.Size(449, 20)
         Me.TitleBox.TabIndex = 0
         '
