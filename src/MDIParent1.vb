@@ -121,15 +121,15 @@ Public Class MDIParent1
 
         If MySheet.Corrected Then           'Only if the answer sheet is corrected, can it be evaluated
             Dim CorrAns As String
-            Dim GetAns As String
+            Dim Result As String
             UsrAns = MySheet.UserAns        'Get the users' answers
-            GetAns = MySheet.GetResult()    'Get the result of the sheet corrected
+            Result = MySheet.GetResult()    'Get the result of the sheet corrected
 
             CorrAns = MySheet.CorrectAns
             Dim RadioCount As Integer = 0
 
-            For j = 0 To GetAns.Length - 1                      'For each character of the correction result do...
-                If GetAns(j) = "C" Then '(Count a question as)
+            For j = 0 To Result.Length - 1                      'For each character of the correction result do...
+                If Result(j) = "C" Then '(Count a question as)
                     CorrCount += 1                                              '        correct if the letter is 'C'
                     ' Colouring the parent panel colours the whole row.
                     Radios(RadioCount).Parent.BackColor = Color.LawnGreen      'Show in green
