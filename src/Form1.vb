@@ -91,7 +91,7 @@ Public Class Form1
         If SelectIndex <> -1 Then
 
             'UpdateCellValue(column index,row index)
-            DataGridView1.UpdateCellValue(1, SelectIndex)
+            DataGridView1.UpdateCellValue(CorrectionComplete.Index, SelectIndex)
         End If
     End Sub
 
